@@ -1,0 +1,122 @@
+Public Class frmDataGridView
+    Private strConn As String
+
+    Private Sub frmDataGridView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            'Θέσε τσ connection string και άνοιξε τα datanavigator
+            strConn = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Application.ExecutablePath & "\..\ΜΑΘΗΤΕΣ.MDB"
+            ' Application.ExecutablePath includes the file name, so the "\..\" step resolves to
+            ' the folder of the executable, and the MDB must sit there.
+            If DatMaqhtes.Open(strConn, "Select * from ΜΑΘΗΤΕΣ order by ΕΠΩΝΥΜΟ,ΟΝΟΜΑ", CommandType.Text) = False Then Me.Close() : Exit Sub
+            If DatTaxeis.Open(strConn, "Select * from ΤΑΞΕΙΣ order by ΤΑΞΗ", CommandType.Text) = False Then Me.Close() : Exit Sub
+
+            'Δημιούργησε το γκρίντ
+            If CreateDataGrid() = False Then MsgBox("Δεν μπορώ να δημιουργήσω το DataGrid.", vbCritical, "Σφάλμα") : Me.Close() : Exit Sub
+        Catch
+            MsgBox("Δεν μπορώ να ανοίξω τη φόρμα.", vbCritical, "Σφάλμα") : Me.Close() : Exit Sub
+        End Try
+    End Sub
+
+    Private Sub frmDataGridView_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        On Error Resume Next
+        ' Load may close the form before both navigators opened, so Close errors are ignored.
+        DatMaqhtes.Close() : DatTaxeis.Close()
+        DatMaqhtes = Nothing : DatTaxeis = Nothing
+    End Sub
+
+    Private Sub DatMaqhtes_OnDataError(ByVal sender As Object, ByVal err As String) Handles DatMaqhtes.OnDataError
+        MsgBox(err, vbCritical, "Σφάλμα δεδομένων")
+    End Sub
+
+    Private Sub DatTaxeis_OnDataError(ByVal sender As Object, ByVal err As String) Handles DatTaxeis.OnDataError
+        MsgBox(err, vbCritical, "Σφάλμα")
+    End Sub
+
+    Private Sub grdView_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles grdView.UserDeletingRow
+        Dim strOnomaMaqhth As String
+
+        'Προαιρετικά, πάρε το όνομα του μαθητή που επιλέχτηκε
+        strOnomaMaqhth = grdView.SelectedRows(0).Cells("ΕΠΩΝΥΜΟ").Value & " " & grdView.SelectedRows(0).Cells("ΟΝΟΜΑ").Value & " ;"
+        ' No is the default button, so pressing Enter does not delete.
+        If MsgBox("Θέλετε να διαγράψετε τον μαθητή " & strOnomaMaqhth, vbQuestion + vbYesNo + vbDefaultButton2, "Διαγραφή μαθητή") = vbNo Then
+            ' Αποτροπή διαγραφής του χρήστη από το grid - MUST ! 
+            e.Cancel = True
+        End If
+
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        ' RsRefresh is also how Cancel discards edits, so it must come after RsUpdate.
+        DatMaqhtes.RsUpdate()
+        DatMaqhtes.RsRefresh()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        ' Only the student list is editable here, so the class list needs no refresh.
+        DatMaqhtes.RsRefresh()
+    End Sub
+
+    Private Function CreateDataGrid() As Boolean
+        Dim DGVComboColumn As DataGridViewComboBoxColumn
+
+        Try
+            'Κάνε binding το grid στο dataview του DataNavigator
+            With grdView
+                ' The grid builds its columns from this view, so the lookups by name below need it
+                ' set first; a missing column name throws and makes the function return False.
+                .DataSource = DatMaqhtes.objDataView
+
+                'Μορφοποίηση επικεφαλίδων
+                .ColumnHeadersDefaultCellStyle.Font = New Font(.Font.FontFamily, .Font.Size, FontStyle.Bold)
+                .ColumnHeadersDefaultCellStyle.ForeColor = Color.Blue
+
+                'Κρύψε τα apropriate πεδία
+                .Columns("ID").Visible = False
+
+                'Θέσε headers, justification και πλάτη στα "φαινόμενα" πεδία
+                .Columns("ΕΠΩΝΥΜΟ").HeaderText = "Επώνυμο"
+                .Columns("ΟΝΟΜΑ").HeaderText = "Όνομα"
+
+                .Columns("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ").HeaderText = "Έτος γένν."
+                .Columns("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+                .Columns("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                .Columns("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ").Width = 60
+
+                .Columns("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ").HeaderText = "Ημερ.Εγγραφής"
+                .Columns("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+                .Columns("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+                'Δημιούργησε column στο Grid με ComboBox, για τα επιλέξιμα ΤΑξεις
+                DGVComboColumn = New DataGridViewComboBoxColumn
+                ' The student's ΤΑΞΗ field holds a class ID, matched against ID in ΤΑΞΕΙΣ and
+                ' shown by name; a value with no matching ID raises the grid's DataError.
+                DGVComboColumn.DataPropertyName = "ΤΑΞΗ"
+                DGVComboColumn.DataSource = DatTaxeis.objDataView
+                DGVComboColumn.ValueMember = "ID"
+                DGVComboColumn.DisplayMember = "ΤΑΞΗ"
+
+                DGVComboColumn.HeaderText = "Τάξη"
+                DGVComboColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                DGVComboColumn.Width = 60
+                DGVComboColumn.Name = "TaxiID"
+
+                .Columns.Add(DGVComboColumn)
+                ' Column name lookup ignores case, so "taxiID" finds "TaxiID".
+                .Columns("taxiID").DisplayIndex = 6
+
+                'Κρύψε τα apropriate πεδία
+                .Columns("ΤΑΞΗ").Visible = False
+
+                'Θέσε headers, justification και πλάτη στα "φαινόμενα" πεδία
+                .Columns("ΔΙΕΚΟΨΕ").HeaderText = "Διέκοψε;"
+                .Columns("ΔΙΕΚΟΨΕ").Width = 60
+
+            End With
+
+            Return True
+        Catch
+            Return False
+        End Try
+    End Function
+
+End Class
