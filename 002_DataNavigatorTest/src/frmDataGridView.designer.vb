@@ -51,11 +51,11 @@ Partial Class frmDataGridView
         Me.DatMaqhtes.ButtonsNavigationEnable = True
         Me.DatMaqhtes.Caption = Nothing
         Me.DatMaqhtes.CaptionWidth = 100
-        Me.DatMaqhtes.FindTypeForString = DataNavigator.DataNavigator.FindTypeForStringEnum.LikeSearch
+        Me.DatMaqhtes.FindTypeForString = DataNavigator.DataNavigator.FindTypeForStringEnum.Contains
         Me.DatMaqhtes.Location = New System.Drawing.Point(2, 267)
         Me.DatMaqhtes.MatchCaseForString = True
         Me.DatMaqhtes.Name = "DatMaqhtes"
-        Me.DatMaqhtes.PrimaryKeyIncrementalType = DataNavigator.DataNavigator.PrimaryKeyIncrementalTypeEnum.Int
+        Me.DatMaqhtes.PrimaryKeyIncrementalType = DataNavigator.DataNavigator.PrimaryKeyIncrementalTypeEnum.AutoIncremental
         Me.DatMaqhtes.RefreshAfterInsert = True
         Me.DatMaqhtes.ShowAddButton = False
         Me.DatMaqhtes.ShowButtonToolTips = False
@@ -100,11 +100,11 @@ Partial Class frmDataGridView
         Me.DatTaxeis.ButtonsNavigationEnable = True
         Me.DatTaxeis.Caption = Nothing
         Me.DatTaxeis.CaptionWidth = 100
-        Me.DatTaxeis.FindTypeForString = DataNavigator.DataNavigator.FindTypeForStringEnum.LikeSearch
+        Me.DatTaxeis.FindTypeForString = DataNavigator.DataNavigator.FindTypeForStringEnum.Contains
         Me.DatTaxeis.Location = New System.Drawing.Point(292, 267)
         Me.DatTaxeis.MatchCaseForString = True
         Me.DatTaxeis.Name = "DatTaxeis"
-        Me.DatTaxeis.PrimaryKeyIncrementalType = DataNavigator.DataNavigator.PrimaryKeyIncrementalTypeEnum.Int
+        Me.DatTaxeis.PrimaryKeyIncrementalType = DataNavigator.DataNavigator.PrimaryKeyIncrementalTypeEnum.AutoIncremental
         Me.DatTaxeis.RefreshAfterInsert = True
         Me.DatTaxeis.ShowAddButton = False
         Me.DatTaxeis.ShowButtonToolTips = False

@@ -189,7 +189,7 @@ Public Class frmKarteles
 
                     ' These settings apply to every later find, overriding the case-sensitive
                     ' setting from the designer.
-                    DatMaqhtes.FindTypeForString = FindTypeForStringEnum.LIKE_ANY_PART
+                    DatMaqhtes.FindTypeForString = FindTypeForStringEnum.Contains
                     DatMaqhtes.MatchCaseForString = False
 
                     ' Αν βρει, βρίσκει το πρώτο από πάνω.
@@ -423,7 +423,7 @@ Public Class frmKarteles
 
         ' Αν δεν επιτρέπεται η ενημέρωση, να βγεί μήνυμα για
         ' μη επιτρεπτή επεξεργαρία.
-        If EdMode <> EnumRsMode.RS_MODE_ADDNEW And _
+        If EdMode <> EnumRsMode.AddNew And _
            DatMaqhtes.AllowEdit = False Then
 
             MsgBox("Δεν επιτρέπεται η μεταβολή των εγγραφών", _
@@ -442,7 +442,7 @@ Public Class frmKarteles
         _isRefreshing = False
 
         ' Αν ήταν Προσθήκη εγγραφής, να γίνει refresh και αναζήτηση της νέας εισχθείσας εγγραφής
-        If EdMode = EnumRsMode.RS_MODE_ADDNEW Then
+        If EdMode = EnumRsMode.AddNew Then
             Me.Cursor = Cursors.WaitCursor
             Binding(DatMaqhtes)
             DatMaqhtes.RsFind("ΕΠΩΝΥΜΟ", LastName)
@@ -465,7 +465,7 @@ Public Class frmKarteles
 
         ' While an insert is pending, Delete cancels it instead of deleting, and AllowDelete is
         ' not checked.
-        If EdMode = EnumRsMode.RS_MODE_ADDNEW Then
+        If EdMode = EnumRsMode.AddNew Then
 
             Mesg = "Θέλετε να ακυρώσετε την εισαγωγή;"
 
