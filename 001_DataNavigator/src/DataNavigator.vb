@@ -1119,8 +1119,15 @@ Public Class DataNavigator
     Public Sub RsUpdate()
         Try
             ' Pending values from the bound controls are pushed into the current row first.
-            ' Without this, HasChanges may not see the edit and nothing is written.
-            Me.ParentForm.BindingContext.Item(objDataView).EndCurrentEdit()
+            ' Without this, HasChanges may not see the edit and nothing is written. Mono's
+            ' EndCurrentEdit does not pull them, so the control that has the focus, not yet
+            ' validated, writes its value.
+            With Me.ParentForm.BindingContext.Item(objDataView)
+                For Each objBinding As Binding In .Bindings
+                    If objBinding.Control.Focused Then objBinding.WriteValue()
+                Next
+                .EndCurrentEdit()
+            End With
 
             If objDataSet.HasChanges() Then
                 objDataAdapter.Update(objDataSet, "Recordset")

@@ -265,6 +265,9 @@ Public Class frmKarteles
                 .BindData(txtEpwnymo, "ΕΠΩΝΥΜΟ")
                 .BindData(txtOnoma, "ΟΝΟΜΑ")
                 .BindData(txtEtosGen, "ΕΤΟΣ_ΓΕΝΝΗΣΗΣ")
+                ' Mono's binding keeps the focus in a box whose text does not parse, so an
+                ' emptied box parses to Null.
+                AddHandler txtEtosGen.DataBindings(0).Parse, AddressOf txtEmpty_ParseNull
 
                 ' The binding is built by hand so that the Format and Parse handlers can be
                 ' attached before BindData.
@@ -274,6 +277,7 @@ Public Class frmKarteles
                 ' τύπου SHORT DATE.
                 AddHandler bdtxtDateInsert.Format, AddressOf txtDateInsert_FormatDate
                 AddHandler bdtxtDateInsert.Parse, AddressOf txtDateInsert_ParseDate
+                AddHandler bdtxtDateInsert.Parse, AddressOf txtEmpty_ParseNull
 
                 .BindData(txtHmeromEisagogis, bdtxtDateInsert)
                 ' Σύνδεση με Combobox.
@@ -336,6 +340,10 @@ Public Class frmKarteles
 
         End Try
 
+    End Sub
+
+    Private Sub txtEmpty_ParseNull(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If "".Equals(e.Value) Then e.Value = DBNull.Value
     End Sub
 
     Private Sub chkDiek_FormatBool(ByVal sender As Object, ByVal e As ConvertEventArgs)
