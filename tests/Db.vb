@@ -1,7 +1,7 @@
 Imports Mono.Data.Sqlite
 
 ' Test helpers: a fresh students database made from the program's own script, read back straight
-' through SQLite, and a form that holds a DataNavigator, as the program's forms do.
+' through SQLite.
 Module Db
     Public Const Students As String = "Select * from ΜΑΘΗΤΕΣ order by ΕΠΩΝΥΜΟ,ΟΝΟΜΑ"
 
@@ -26,19 +26,34 @@ Module Db
             End Using
         End Using
     End Function
+End Module
 
-    ' The form is shown so that the bound controls follow the binding manager as on screen.
-    Public Function NewNavigator(ByVal strConn As String, Optional ByVal strSql As String = Students) As DataNavigator.DataNavigator
-        Dim frm As New Form
-        Dim nav As New DataNavigator.DataNavigator
+' A DataNavigator on a shown form, as the program's forms hold it, over a fresh database. The form
+' is disposed after each test; OnDataError messages are kept in Errors.
+Public MustInherit Class NavigatorTest
+    Implements IDisposable
+
+    Protected ReadOnly frm As New Form
+    Protected ReadOnly nav As New DataNavigator.DataNavigator
+    Protected ReadOnly strConn As String = NewDatabase()
+    Protected ReadOnly Errors As New List(Of String)
+
+    Protected Sub New()
         frm.Controls.Add(nav)
         frm.Show()
-        If strSql IsNot Nothing Then Assert.True(nav.Open(strConn, strSql, CommandType.Text))
-        Return nav
-    End Function
+        AddHandler nav.OnDataError, Sub(sender As Object, err As String) Errors.Add(err)
+    End Sub
+
+    Protected Sub OpenStudents()
+        Assert.True(nav.Open(strConn, Students, CommandType.Text))
+    End Sub
 
     ' The row at the navigator's position.
-    Public Function Row(ByVal nav As DataNavigator.DataNavigator) As DataRowView
+    Protected Function Row() As DataRowView
         Return nav.objDataView(nav.RsPosition())
     End Function
-End Module
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        frm.Dispose()
+    End Sub
+End Class

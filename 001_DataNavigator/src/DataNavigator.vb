@@ -108,6 +108,8 @@ Public Class DataNavigator
             If CaptionWidth <> Value Then
                 _CaptionWidth = Value
                 txtCaption.Width = Value
+                ' Mono lays the caption out at its text's width; this minimum keeps the one set here.
+                txtCaption.TextBox.MinimumSize = New Size(Value, 0)
             End If
         End Set
     End Property

@@ -87,7 +87,7 @@ Public Class frmDataGridView
                 .Columns("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
                 'Δημιούργησε column στο Grid με ComboBox, για τα επιλέξιμα ΤΑξεις
-                DGVComboColumn = New DataGridViewComboBoxColumn
+                DGVComboColumn = New DataGridViewComboBoxColumn With {.CellTemplate = New DataGridViewComboBoxCellByName}
                 ' The student's ΤΑΞΗ field holds a class ID, matched against ID in ΤΑΞΕΙΣ and
                 ' shown by name; a value with no matching ID raises the grid's DataError.
                 DGVComboColumn.DataPropertyName = "ΤΑΞΗ"
@@ -101,8 +101,8 @@ Public Class frmDataGridView
                 DGVComboColumn.Name = "TaxiID"
 
                 .Columns.Add(DGVComboColumn)
-                ' Column name lookup ignores case, so "taxiID" finds "TaxiID".
-                .Columns("taxiID").DisplayIndex = 6
+                ' Mono's column lookup by name is case-sensitive, so the name is given as set.
+                .Columns("TaxiID").DisplayIndex = 6
 
                 'Κρύψε τα apropriate πεδία
                 .Columns("ΤΑΞΗ").Visible = False
@@ -119,4 +119,24 @@ Public Class frmDataGridView
         End Try
     End Function
 
+End Class
+
+' Mono's combo cell shows and parses the raw ID; this one looks the class's name up in its
+' DataSource, as the combo column does on Windows.
+Public Class DataGridViewComboBoxCellByName
+    Inherits DataGridViewComboBoxCell
+
+    Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As System.ComponentModel.TypeConverter, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
+        For Each objRow As DataRowView In DataSource
+            If objRow(ValueMember).Equals(value) Then Return objRow(DisplayMember)
+        Next
+        Return ""
+    End Function
+
+    Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
+        For Each objRow As DataRowView In DataSource
+            If objRow(DisplayMember).Equals(formattedValue) Then Return objRow(ValueMember)
+        Next
+        Return DBNull.Value
+    End Function
 End Class
