@@ -20,7 +20,7 @@ Partial Class frmDataGridView
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.grdView = New System.Windows.Forms.DataGridView()
+        Me.grdView = New DataGridViewAskingDelete()
         Me.DatMaqhtes = New DataNavigator.DataNavigator()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.btnSave = New System.Windows.Forms.Button()

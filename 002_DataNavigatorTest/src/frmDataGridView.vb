@@ -48,12 +48,18 @@ Public Class frmDataGridView
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' RsRefresh is also how Cancel discards edits, so it must come after RsUpdate.
         DatMaqhtes.RsUpdate()
+        ' Mono's grid puts a pending new row into the view that the reload empties, and then
+        ' misses the reload; without its new row meanwhile, it shows the reloaded rows.
+        grdView.AllowUserToAddRows = False
         DatMaqhtes.RsRefresh()
+        grdView.AllowUserToAddRows = True
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Only the student list is editable here, so the class list needs no refresh.
+        grdView.AllowUserToAddRows = False
         DatMaqhtes.RsRefresh()
+        grdView.AllowUserToAddRows = True
     End Sub
 
     Private Function CreateDataGrid() As Boolean
@@ -138,5 +144,22 @@ Public Class DataGridViewComboBoxCellByName
             If objRow(DisplayMember).Equals(formattedValue) Then Return objRow(ValueMember)
         Next
         Return DBNull.Value
+    End Function
+End Class
+
+' Mono's grid deletes the selected rows at the Delete key without raising UserDeletingRow; this one
+' raises it first there, and a cancel keeps the rows.
+Public Class DataGridViewAskingDelete
+    Inherits DataGridView
+
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If e.KeyCode = Keys.Delete AndAlso Not IsCurrentCellInEditMode AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For Each objRow As DataGridViewRow In SelectedRows
+                Dim objArgs As New DataGridViewRowCancelEventArgs(objRow)
+                OnUserDeletingRow(objArgs)
+                If objArgs.Cancel Then Return True
+            Next
+        End If
+        Return MyBase.ProcessDataGridViewKey(e)
     End Function
 End Class

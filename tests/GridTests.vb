@@ -1,0 +1,44 @@
+Imports DataNavigator_Test
+
+Public Class GridTests
+    Inherits ScreenTest(Of frmDataGridView)
+
+    Private Function Cell(ByVal intRow As Integer, ByVal strColumn As String) As DataGridViewCell
+        Return frm.grdView.Rows(intRow).Cells(strColumn)
+    End Function
+
+    <Fact>
+    Public Sub ShowsTheStudentsWithTheirClassByName()
+        With frm.grdView
+            Assert.Equal(8, .Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.False(.Columns("ID").Visible)
+            Assert.False(.Columns("ΤΑΞΗ").Visible)
+            Assert.Equal({"Επώνυμο", "Τάξη"}, { .Columns("ΕΠΩΝΥΜΟ").HeaderText, .Columns("TaxiID").HeaderText})
+            Assert.True(.ColumnHeadersDefaultCellStyle.Font.Bold)
+            Assert.Equal(Color.Blue, .ColumnHeadersDefaultCellStyle.ForeColor)
+        End With
+        Assert.Equal({"Αντωνίου", "Γ"}, {Cell(0, "ΕΠΩΝΥΜΟ").FormattedValue, Cell(0, "TaxiID").FormattedValue})
+        Assert.Equal("Α", Cell(1, "TaxiID").FormattedValue)
+    End Sub
+
+    <Fact>
+    Public Sub EditsChangeTheViewUntilSaveWritesThemAll()
+        Cell(0, "ΟΝΟΜΑ").Value = "Άννα"
+        ' Choosing a class in the combo column gives its ID.
+        Cell(1, "TaxiID").Value = Cell(1, "TaxiID").ParseFormattedValue("Β", Nothing, Nothing, Nothing)
+        Cell(1, "ΔΙΕΚΟΨΕ").Value = True
+        Const strState As String = "select group_concat(ID || ΟΝΟΜΑ || ΤΑΞΗ || ΔΙΕΚΟΨΕ, ',') from ΜΑΘΗΤΕΣ where ID in (5, 6, 8)"
+        Assert.Equal("5Δημήτρης20,6Κατερίνα30,8Πέτρος10", Exec(strConn, strState))
+        frm.btnSave.PerformClick()
+        Assert.Equal("5Δημήτρης20,6Άννα30,8Πέτρος21", Exec(strConn, strState))
+        Assert.Equal({"Άννα", "Β"}, {Cell(0, "ΟΝΟΜΑ").FormattedValue, Cell(1, "TaxiID").FormattedValue})
+    End Sub
+
+    <Fact>
+    Public Sub CancelDropsEveryChangeSinceTheLastSave()
+        Cell(0, "ΟΝΟΜΑ").Value = "Άννα"
+        frm.btnCancel.PerformClick()
+        Assert.Equal("Κατερίνα", Cell(0, "ΟΝΟΜΑ").FormattedValue)
+        Assert.False(frm.DatMaqhtes.HasChanges)
+    End Sub
+End Class
