@@ -31,10 +31,7 @@ Namespace Global.System.Data.OleDb
         Public Sub Open()
             Dim Builder As New Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
             Dim strFile As String = IO.Path.GetFullPath(CStr(Builder("Data Source")).Replace("\"c, IO.Path.DirectorySeparatorChar))
-            If Not IO.File.Exists(strFile) Then
-                Throw New IO.FileNotFoundException("Could not find file '" & strFile & "'.", strFile)
-            End If
-            Inner.ConnectionString = "Data Source=" & strFile
+            Inner.ConnectionString = "Data Source=" & strFile & ";FailIfMissing=True"
             Inner.Open()
         End Sub
 
