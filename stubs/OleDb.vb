@@ -29,8 +29,8 @@ Namespace Global.System.Data.OleDb
         ' "C:\App\prog.exe\..\DATA.MDB": a backslash is a path separator and the ".." steps back
         ' over the exe's name. A missing file is an error; no file is created.
         Public Sub Open()
-            Dim Builder As New Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
-            Dim strFile As String = IO.Path.GetFullPath(CStr(Builder("Data Source")).Replace("\"c, IO.Path.DirectorySeparatorChar))
+            Dim objBuilder As New Common.DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
+            Dim strFile As String = IO.Path.GetFullPath(CStr(objBuilder("Data Source")).Replace("\"c, IO.Path.DirectorySeparatorChar))
             Inner.ConnectionString = "Data Source=" & strFile & ";FailIfMissing=True"
             Inner.Open()
         End Sub
