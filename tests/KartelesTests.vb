@@ -33,7 +33,7 @@ Public Class KartelesTests
         frm.DatMaqhtes.BtnNext.PerformClick()
         Assert.Equal("2 / 8", frm.DatMaqhtes.Caption)
         Assert.Equal({"Βασιλείου", "2010", "Α"}, {frm.txtEpwnymo.Text, frm.txtEtosGen.Text, frm.cboTaxeis.Text})
-        Assert.True(frm.chkDiekopse.Checked = False)
+        Assert.False(frm.chkDiekopse.Checked)
         frm.DatMaqhtes.BtnLast.PerformClick()
         Assert.Equal("8 / 8", frm.DatMaqhtes.Caption)
         Assert.True(frm.chkDiekopse.Checked)
