@@ -48,6 +48,14 @@ Public MustInherit Class NavigatorTest
         Assert.True(nav.Open(strConn, Students, CommandType.Text))
     End Sub
 
+    ' A text box on the form, bound to strField.
+    Protected Function BoundTextBox(ByVal strField As String) As TextBox
+        Dim txt As New TextBox
+        frm.Controls.Add(txt)
+        nav.BindData(txt, strField)
+        Return txt
+    End Function
+
     ' The row at the navigator's position.
     Protected Function Row() As DataRowView
         Return nav.objDataView(nav.RsPosition())

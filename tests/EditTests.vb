@@ -25,9 +25,7 @@ Public Class EditTests
     <Fact>
     Public Sub UpdateWritesTheEditOfABoundControl()
         OpenStudents()
-        Dim txtOnoma As New TextBox
-        frm.Controls.Add(txtOnoma)
-        nav.BindData(txtOnoma, "ΟΝΟΜΑ")
+        Dim txtOnoma As TextBox = BoundTextBox("ΟΝΟΜΑ")
         txtOnoma.Focus()
         txtOnoma.Text = "Κατερίνα Μ"
         Assert.Equal(DataNavigator.DataNavigator.EnumRsMode.Normal, nav.RsMode())

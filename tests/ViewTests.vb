@@ -30,13 +30,34 @@ Public Class ViewTests
     End Sub
 
     <Fact>
+    Public Sub AFilterKeepsThePositionWithinItsRowsAndDeleteTakesTheRowShown()
+        OpenStudents()
+        Dim txtOnoma As TextBox = BoundTextBox("ΟΝΟΜΑ")
+        nav.RsGotoRecord(3)
+        nav.RsFilter("ΕΠΩΝΥΜΟ LIKE 'Ιωάν%'")
+        Assert.Equal(0, nav.RsPosition())
+        Assert.Equal("Σοφία", txtOnoma.Text)
+        nav.RsDelete()
+        Assert.Equal(0L, Exec(strConn, "select count(*) from ΜΑΘΗΤΕΣ where ΕΠΩΝΥΜΟ = 'Ιωάννου'"))
+        Assert.Equal(-1, nav.RsPosition())
+        nav.RsFilter("")
+        Assert.Equal(0, nav.RsPosition())
+        Assert.Equal("Κατερίνα", txtOnoma.Text)
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
     Public Sub ABadFilterReturnsFalseAndKeepsTheFilter()
         OpenStudents()
+        Dim txtOnoma As TextBox = BoundTextBox("ΟΝΟΜΑ")
         nav.RsFilter("ΤΑΞΗ = 1")
         Assert.False(nav.RsFilter("ΤΑΞΗ = = 1"))
         Assert.Single(Errors)
         Assert.Equal("ΤΑΞΗ = 1", nav.FilterText)
         Assert.Equal(3, nav.RsCount())
+        ' The bound box still follows the moves.
+        nav.RsGotoRecord(1)
+        Assert.Equal(nav.objDataView(1)("ΟΝΟΜΑ"), txtOnoma.Text)
     End Sub
 
     <Fact>

@@ -706,7 +706,18 @@ Public Class DataNavigator
         Try
             'Το τρέχον record δεν αλλάζει! 
             'Επί της ουσίας όμως έιμαι positioned σε άλλο από το αναμενόμενο!
-            objDataView.RowFilter() = strFilter
+            ' Mono's binding manager keeps a position past the filtered rows, where Windows moves it
+            ' to the last of them (none: -1); with the binding suspended, Mono moves it so too, and
+            ' Refresh then shows the row there in the bound controls.
+            With CType(ParentForm.BindingContext.Item(objDataView), CurrencyManager)
+                .SuspendBinding()
+                Try
+                    objDataView.RowFilter() = strFilter
+                Finally
+                    .ResumeBinding()
+                End Try
+                .Refresh()
+            End With
             ' FilterText changes only after the view has accepted the expression; a bad expression
             ' leaves it unchanged. An empty string clears the filter.
             _FilterText = strFilter
