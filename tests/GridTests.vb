@@ -41,4 +41,13 @@ Public Class GridTests
         Assert.Equal("Κατερίνα", Cell(0, "ΟΝΟΜΑ").FormattedValue)
         Assert.False(frm.DatMaqhtes.HasChanges)
     End Sub
+
+    <Fact>
+    Public Sub AClickOnTheGridTakesTheFocus()
+        frm.btnSave.Focus()
+        ' A mouse press on a cell, as a click raises it.
+        Dim objCell As Rectangle = frm.grdView.GetCellDisplayRectangle(frm.grdView.Columns("ΟΝΟΜΑ").Index, 4, False)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grdView, {New MouseEventArgs(MouseButtons.Left, 1, objCell.X + 5, objCell.Y + 5, 0)})
+        Assert.True(frm.grdView.Focused)
+    End Sub
 End Class

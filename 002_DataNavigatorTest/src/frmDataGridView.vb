@@ -162,4 +162,11 @@ Public Class DataGridViewAskingDelete
         End If
         Return MyBase.ProcessDataGridViewKey(e)
     End Function
+
+    ' Mono's grid does not take the focus when it is clicked, so once a message box has closed the
+    ' keys go elsewhere; this one takes it, as on Windows.
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        Focus()
+        MyBase.OnMouseDown(e)
+    End Sub
 End Class
