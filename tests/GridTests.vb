@@ -43,6 +43,27 @@ Public Class GridTests
     End Sub
 
     <Fact>
+    Public Sub TheDeleteKeyAsksForEachSelectedStudentByName()
+        Dim lstAsked As New List(Of String)
+        ' Answers Yes to each question, keeping its text (Mono's message box holds it in msgbox_text).
+        Dim tmrAnswer As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler tmrAnswer.Tick, Sub()
+                                       For Each objForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If objForm.GetType.Name = "MessageBoxForm" Then
+                                               lstAsked.Add(objForm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(objForm))
+                                               objForm.DialogResult = DialogResult.Yes
+                                           End If
+                                       Next
+                                   End Sub
+        frm.grdView.Rows(0).Selected = True
+        frm.grdView.Rows(1).Selected = True
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grdView, {New KeyEventArgs(Keys.Delete)})
+        tmrAnswer.Dispose()
+        Assert.Equal({"Θέλετε να διαγράψετε τον μαθητή Βασιλείου Πέτρος ;", "Θέλετε να διαγράψετε τον μαθητή Αντωνίου Κατερίνα ;"}, lstAsked.OrderByDescending(Function(s) s))
+        Assert.Equal(6, frm.DatMaqhtes.objDataView.Count)
+    End Sub
+
+    <Fact>
     Public Sub AClickOnTheGridTakesTheFocus()
         frm.btnSave.Focus()
         ' A mouse press on a cell, as a click raises it.

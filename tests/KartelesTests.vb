@@ -69,6 +69,15 @@ Public Class KartelesTests
     End Sub
 
     <Fact>
+    Public Sub EmptyingTheBoxesOfAnEmptyViewChangesNoRow()
+        frm.DatMaqhtes.BtnNext.PerformClick()
+        frm.DatMaqhtes.RsFilter("ΕΠΩΝΥΜΟ LIKE 'Ω%'")
+        frm.txtEtosGen.Text = ""
+        frm.txtHmeromEisagogis.Text = ""
+        Assert.False(frm.DatMaqhtes.HasChanges)
+    End Sub
+
+    <Fact>
     Public Sub SortDescendingMovesToTheFirstStudentAndChecksTheMenu()
         frm.DatMaqhtes.BtnLast.PerformClick()
         frm.TbrBtnSortDESC.PerformClick()
@@ -93,13 +102,18 @@ Public Class FindMaqTests
 
     <Fact>
     Public Sub OkGivesTheNamesAndTypedValuesOfTheFilledFields()
-        frm.Show()
+        ' Each showing presses OK.
+        AddHandler frm.VisibleChanged, Sub() If frm.Visible Then frm.BeginInvoke(Sub() frm.OK_Button.PerformClick())
         frm.txtEpwnymo.Text = "παπ"
         frm.txtEtosGen.Text = "2010"
         frm.txtHmeromEggr.Text = "9/12/2022"
-        frm.OK_Button.PerformClick()
-        Assert.Equal(DialogResult.OK, frm.DialogResult)
+        Assert.Equal(DialogResult.OK, frm.ShowDialog())
         Assert.Equal({"ΕΠΩΝΥΜΟ", "παπ", "ΕΤΟΣ_ΓΕΝΝΗΣΗΣ", 2010, "ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ", #9/12/2022#}, frm.FindString)
+        ' Shown again, it gives only the fields filled now.
+        frm.txtEpwnymo.Text = ""
+        frm.txtHmeromEggr.Text = ""
+        Assert.Equal(DialogResult.OK, frm.ShowDialog())
+        Assert.Equal({"ΕΤΟΣ_ΓΕΝΝΗΣΗΣ", 2010}, frm.FindString)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -1234,15 +1234,17 @@ Public Class DataNavigator
     End Function
 
     Public Function ExecuteReader(ByVal strSQL As String, ByVal strConnectionString As String) As OleDbDataReader
+        Dim objMiniConnection As OleDbConnection = New OleDbConnection
         Try
             ' The connection is not disposed here because the reader needs it. CloseConnection
             ' closes it when the caller closes the reader, so the caller must close it.
-            Dim objMiniConnection As OleDbConnection = New OleDbConnection
             objMiniConnection.ConnectionString() = strConnectionString
             objMiniConnection.Open()
             Dim objMiniCommand As OleDbCommand = New OleDbCommand(strSQL, objMiniConnection)
             Return objMiniCommand.ExecuteReader(CommandBehavior.CloseConnection)
         Catch ex As Exception
+            ' Without a reader nothing else closes the connection.
+            objMiniConnection.Dispose()
             RaiseEvent OnDataError(Me, "Δεν μπορώ να δημιουργήσω το DataReader" + ControlChars.NewLine + ControlChars.NewLine + ex.Message())
             Return Nothing
         End Try
@@ -1437,13 +1439,13 @@ Public Class DataNavigator
     Private Sub DefineShowingExtrabuttons()
         ' The separator before Save shows only with Save. The main separator hides only when both
         ' Add and Delete are hidden.
-        If Not BtnSave.Visible Then
+        If Not BtnSave.Available Then
             TbrSeparator2.Visible = False
         Else
             TbrSeparator2.Visible = True
         End If
 
-        If Not BtnDelete.Visible And Not BtnAdd.Visible Then
+        If Not BtnDelete.Available And Not BtnAdd.Available Then
             tbrSeparatorMain.Visible = False
         Else
             tbrSeparatorMain.Visible = True

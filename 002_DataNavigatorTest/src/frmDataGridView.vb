@@ -36,7 +36,7 @@ Public Class frmDataGridView
         Dim strOnomaMaqhth As String
 
         'Προαιρετικά, πάρε το όνομα του μαθητή που επιλέχτηκε
-        strOnomaMaqhth = grdView.SelectedRows(0).Cells("ΕΠΩΝΥΜΟ").Value & " " & grdView.SelectedRows(0).Cells("ΟΝΟΜΑ").Value & " ;"
+        strOnomaMaqhth = e.Row.Cells("ΕΠΩΝΥΜΟ").Value & " " & e.Row.Cells("ΟΝΟΜΑ").Value & " ;"
         ' No is the default button, so pressing Enter does not delete.
         If MsgBox("Θέλετε να διαγράψετε τον μαθητή " & strOnomaMaqhth, vbQuestion + vbYesNo + vbDefaultButton2, "Διαγραφή μαθητή") = vbNo Then
             ' Αποτροπή διαγραφής του χρήστη από το grid - MUST ! 

@@ -26,6 +26,8 @@ Public Class frmFindMaq
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' The dialog may be shown again; only this OK's fields are given.
+        strCreateFind.Clear()
         If txtEpwnymo.TextLength > 0 Then
             strCreateFind.Add("ΕΠΩΝΥΜΟ")
             strCreateFind.Add(txtEpwnymo.Text)

@@ -108,14 +108,14 @@ Public Class frmKarteles
 
                 'Αν διαγράψει το κείμενο, να δώσει τιμή Null.
                 Case "txtEtosGen"
-                    ' An empty box skips Validating, so the field is set to DBNull here. Without
-                    ' this the cleared value would never reach the row as Null.
-                    If txtEtosGen.TextLength = 0 Then
+                    ' An empty box skips Validating, so the field of the row shown, if any, is set
+                    ' to DBNull here. Without this the cleared value would never reach the row as Null.
+                    If txtEtosGen.TextLength = 0 And DatMaqhtes.RsPosition() >= 0 Then
                         DatMaqhtes.objDataView(DatMaqhtes.RsPosition()).Item("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ") = System.DBNull.Value
                     End If
 
                 Case "txtHmeromEisagogis"
-                    If txtHmeromEisagogis.TextLength = 0 Then
+                    If txtHmeromEisagogis.TextLength = 0 And DatMaqhtes.RsPosition() >= 0 Then
                         DatMaqhtes.objDataView(DatMaqhtes.RsPosition()).Item("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ") = System.DBNull.Value
                     End If
 
