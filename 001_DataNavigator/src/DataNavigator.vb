@@ -547,7 +547,7 @@ Public Class DataNavigator
         ' There is no error handling here, so the control must sit on a form. Controls bound
         ' through BindData use that form's BindingContext, which ties their current row to this
         ' position. RsMode calls this too.
-        RsPosition = CType(Me.ParentForm.BindingContext.Item(objDataView), BindingManagerBase).Position()
+        RsPosition = Me.ParentForm.BindingContext.Item(objDataView).Position()
     End Function
 
     '###############################################################################
@@ -682,7 +682,7 @@ Public Class DataNavigator
         Try
             For Each strKeyField In strKeyFields
                 ' Fields are joined with commas: ("Name", "Age DESC") gives "Name,Age DESC".
-                strSortStatement = CType(IIf(strSortStatement = "", strKeyField, strSortStatement + "," + strKeyField), String)
+                strSortStatement = IIf(strSortStatement = "", strKeyField, strSortStatement + "," + strKeyField)
             Next
 
             ' With no fields, or only blank ones, the current sort and SortText stay as they are
@@ -747,7 +747,7 @@ Public Class DataNavigator
                     RsUpdate()
                 End If
                 If Not RsEmpty() Then
-                    CType(ParentForm.BindingContext.Item(objDataView), BindingManagerBase).Position() = NewPosition
+                    ParentForm.BindingContext.Item(objDataView).Position() = NewPosition
                 End If
                 RaiseEvent OnMoveComplete(Me)
             End If
@@ -1426,7 +1426,7 @@ Public Class DataNavigator
                 Case FindTypeForStringEnum.Contains
                     ' InStr gives a 1-based position, or 0 when the text is absent. Binary
                     ' comparison is used because case was already handled above.
-                    Return CType(IIf(InStr(1, strTempFieldValueForCompare, strTempValueToSearch, CompareMethod.Binary) = 0, False, True), Boolean)
+                    Return InStr(1, strTempFieldValueForCompare, strTempValueToSearch, CompareMethod.Binary) <> 0
             End Select
 
         Catch
