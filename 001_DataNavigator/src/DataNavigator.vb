@@ -1363,7 +1363,6 @@ Public Class DataNavigator
 
     Private Function MakeDataView() As Boolean
         Try
-            objDataView = New DataView
             ' objDataView is the table's DefaultView, not an independent view. RowFilter and Sort
             ' set through RsFilter and RsSort live on it and survive RsRefresh.
             objDataView = objDataSet.Tables("Recordset").DefaultView
