@@ -62,7 +62,7 @@ Public Class frmFindMaq
             If txtEtosGen.TextLength = 0 Then Exit Sub
             ' The text-to-Integer assignment throws on non-numeric text. The Catch then cancels,
             ' keeping focus in the box. An empty box means no criterion.
-            Dim dblTemp As Integer = txtEtosGen.Text
+            Dim intTemp As Integer = txtEtosGen.Text
             e.Cancel = False
         Catch
             MsgBox("Μη έγκυρο έτος γέννησης", MsgBoxStyle.Exclamation, "Ετος γέννησης")

@@ -152,7 +152,7 @@ Public Class frmKarteles
     End Sub
 
 
-    Private Sub txtHmeromGen_Validating(ByVal sender As Object, _
+    Private Sub txtHmeromEisagogis_Validating(ByVal sender As Object, _
                              ByVal e As System.ComponentModel.CancelEventArgs) _
                              Handles txtHmeromEisagogis.Validating
 
@@ -162,7 +162,7 @@ Public Class frmKarteles
             ' The conversion follows the current culture's date format.
             Try
                 ' Μετατρέπεται σε ημερομηνία
-                Dim EtosGen As Date = txtHmeromEisagogis.Text
+                Dim HmeromEisagogis As Date = txtHmeromEisagogis.Text
                 e.Cancel = False
 
             Catch
@@ -195,7 +195,7 @@ Public Class frmKarteles
                     ' Αν βρει, βρίσκει το πρώτο από πάνω.
 
                     If DatMaqhtes.RsFind(frmFindMaq.FindString) Then
-                        ShowPosition((DatMaqhtes))
+                        ShowPosition(DatMaqhtes)
                     Else
                         MsgBox("Δεν βρέθηκε", vbInformation Or MsgBoxStyle.ApplicationModal, "Εύρεση")
                     End If
